@@ -544,7 +544,7 @@ Partial Public Class Form1
         Chart1.Series(4).ChartType = SeriesChartType.Line
         Chart1.Series.Add("June")
         Chart1.Series(5).ChartType = SeriesChartType.Line
-        Chart1.Series.Add("Jule")
+        Chart1.Series.Add("July")
         Chart1.Series(6).ChartType = SeriesChartType.Line
         Chart1.Series.Add("August")
         Chart1.Series(7).ChartType = SeriesChartType.Line

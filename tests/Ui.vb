@@ -31,6 +31,11 @@ Friend Module Ui
         Return Enumerable.Range(0, days).Select(Function(i) start.AddDays(i).ToString("yyyy-MM-dd") & ControlChars.Tab & discharge(start.AddDays(i)).ToString(Globalization.CultureInfo.InvariantCulture)).ToArray()
     End Function
 
+    ' A new empty folder for the files of one test.
+    Function Folder() As String
+        Return Directory.CreateDirectory(Path.Combine(Path.GetTempPath(), Guid.NewGuid().ToString())).FullName
+    End Function
+
     ' One column of the result table, row 0 to row 200.
     Function Column(window As Form1, index As Integer) As Double()
         Return Enumerable.Range(0, 201).Select(Function(row) CDbl(window.DataGridView2.Rows(row).Cells(index).Value)).ToArray()
