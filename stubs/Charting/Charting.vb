@@ -1,8 +1,5 @@
 ' Stand-in for System.Windows.Forms.DataVisualization.Charting, whose Mono build throws
 ' NotImplementedException: only the members that FDC 2.1 calls, drawn by ZedGraph.
-Imports System.Collections.ObjectModel
-Imports System.Drawing.Imaging
-Imports ZedGraph
 
 Namespace System.Windows.Forms.DataVisualization.Charting
 
