@@ -45,17 +45,12 @@ Friend Module Ui
     ' button with the caption.
     Function Press(caption As String, Optional typed As String = Nothing) As (String, Action(Of Form))
         Return (caption, Sub(dialog)
-                             If typed IsNot Nothing Then Boxes(dialog).First().Text = typed
+                             If typed IsNot Nothing Then Descendants(dialog).First(Function(c) TypeOf c Is TextBox OrElse (TypeOf c Is ComboBox AndAlso CType(c, ComboBox).DropDownStyle <> ComboBoxStyle.DropDownList)).Text = typed
                          End Sub)
     End Function
 
-    Private Function Boxes(parent As Control) As IEnumerable(Of Control)
-        Dim found = parent.Controls.Cast(Of Control)().Where(Function(c) TypeOf c Is TextBox OrElse (TypeOf c Is ComboBox AndAlso CType(c, ComboBox).DropDownStyle <> ComboBoxStyle.DropDownList))
-        Return found.Concat(parent.Controls.Cast(Of Control)().SelectMany(Function(c) Boxes(c)))
-    End Function
-
-    Private Function Buttons(parent As Control) As IEnumerable(Of Button)
-        Return parent.Controls.OfType(Of Button)().Concat(parent.Controls.Cast(Of Control)().SelectMany(Function(c) Buttons(c)))
+    Private Function Descendants(parent As Control) As IEnumerable(Of Control)
+        Return parent.Controls.Cast(Of Control)().SelectMany(Function(c) {c}.Concat(Descendants(c)))
     End Function
 
     ' Runs the click while a timer plays the steps in turn, each on the newest dialog open once it
@@ -70,19 +65,18 @@ Friend Module Ui
                 Dim dialog = Application.OpenForms.Cast(Of Form)().LastOrDefault(Function(f) f.Modal AndAlso f.Visible)
                 If dialog Is Nothing Then Return
                 Dim message = dialog.GetType().GetField("msgbox_text", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
-                If queue.Count = 0 Then
-                    If message IsNot Nothing Then messages.Add(message.GetValue(dialog))
-                    dialog.DialogResult = DialogResult.Cancel
-                    Return
-                End If
-                Dim button = Buttons(dialog).FirstOrDefault(Function(b) b.Text.Replace("&", "") = queue.Peek().Caption)
-                If button Is Nothing Then Return
-                Dim nextStep = queue.Dequeue()
+                Dim button = If(queue.Count = 0, Nothing, Descendants(dialog).OfType(Of Button)().FirstOrDefault(Function(b) b.Text.Replace("&", "") = queue.Peek().Caption))
+                If queue.Count > 0 AndAlso button Is Nothing Then Return
                 If message IsNot Nothing Then messages.Add(message.GetValue(dialog))
-                dialog.BeginInvoke(Sub()
-                                       nextStep.Act(dialog)
-                                       button.PerformClick()
-                                   End Sub)
+                If button Is Nothing Then
+                    dialog.DialogResult = DialogResult.Cancel
+                Else
+                    Dim nextStep = queue.Dequeue()
+                    dialog.BeginInvoke(Sub()
+                                           nextStep.Act(dialog)
+                                           button.PerformClick()
+                                       End Sub)
+                End If
             End Sub
         timer.Start()
         click()
