@@ -19,7 +19,7 @@ Namespace System.Windows.Forms.DataVisualization.Charting
     Public Class Chart
         Inherits ZedGraphControl
 
-        Public ReadOnly Property Series As New SeriesCollection
+        Public ReadOnly Property Series As New SeriesCollection(Me)
         Public ReadOnly Property ChartAreas As New ChartAreaCollection(Me)
         Public ReadOnly Property Legends As New List(Of Legend)
 
@@ -114,7 +114,29 @@ Namespace System.Windows.Forms.DataVisualization.Charting
     End Class
 
     Public Class SeriesCollection
-        Inherits List(Of Series)
+        Inherits Collection(Of Series)
+
+        Private ReadOnly owner As Chart
+
+        Friend Sub New(owner As Chart)
+            Me.owner = owner
+        End Sub
+
+        ' Redraws the chart when a series is added or removed, or all are cleared.
+        Protected Overrides Sub InsertItem(index As Integer, item As Series)
+            MyBase.InsertItem(index, item)
+            owner.Invalidate()
+        End Sub
+
+        Protected Overrides Sub RemoveItem(index As Integer)
+            MyBase.RemoveItem(index)
+            owner.Invalidate()
+        End Sub
+
+        Protected Overrides Sub ClearItems()
+            MyBase.ClearItems()
+            owner.Invalidate()
+        End Sub
 
         Public Overloads Function Add(name As String) As Series
             Dim line As New Series(name)
