@@ -56,7 +56,8 @@ Partial Public Class Form1
 
     Private Sub SaveResultToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SaveResultToolStripMenuItem.Click
 
-        ' Any failing statement in this handler is skipped without a message.
+        ' Any failing statement in this handler is skipped; only a file that cannot be written
+        ' is reported.
         On Error Resume Next
 
         Dim ColumnsCount As Integer
@@ -69,7 +70,7 @@ Partial Public Class Form1
         Me.Cursor = Cursors.WaitCursor
         On Error Resume Next
 
-        RowsCount = DataGridView2.Rows.Count - 1
+        RowsCount = DataGridView2.Rows.Count - 2
         ColumnsCount = DataGridView2.Columns.Count - 1
         newRow = ""
         SaveFileDialog1 = New SaveFileDialog()
@@ -86,6 +87,8 @@ Partial Public Class Form1
             End If
             ' The existing file was deleted first, so appending here writes a fresh file.
             writer = System.IO.File.AppendText(SaveFileDialog1.FileName)
+            ' A file that cannot be written is reported, as nothing goes into it.
+            If writer Is Nothing Then MsgBox(Err.Description, MsgBoxStyle.Critical)
             For i = 0 To ColumnsCount
                 ' The output is tab-separated text whatever extension was picked in the dialog.
                 newRow = newRow + DataGridView2.Columns(i).HeaderText & ControlChars.Tab
@@ -189,9 +192,7 @@ Partial Public Class Form1
             ' even number.
             j_poz = Convert.ToInt32((((Percentil - 100) * (-1)) / 100) * (DataGridView1.Rows.Count - 2))
 
-            ' Each value goes one row above the percentile it came from. At n1 = 0 the row index
-            ' is -1, the error is swallowed by On Error Resume Next, and that pass writes nothing.
-            DataGridView2.Rows(n1 - 1).Cells(1).Value = empArray(j_poz).ToString
+            DataGridView2.Rows(n1).Cells(1).Value = empArray(j_poz).ToString
 
             n1 = n1 + 1
         Loop
@@ -204,7 +205,7 @@ Partial Public Class Form1
         DataGridView2.Rows(DataGridView2.Rows.Count - 2).Cells(1).Value = empArray(0).ToString
         max = DataGridView1.Rows(0).Cells(1).Value
 
-        For i = 1 To DataGridView1.Rows.Count - 1
+        For i = 1 To DataGridView1.Rows.Count - 2
 
             If DataGridView1.Rows(i).Cells(1).Value > max Then
                 max = DataGridView1.Rows(i).Cells(1).Value
@@ -215,6 +216,15 @@ Partial Public Class Form1
 
         ' Row 0, the 0% percentile, is overwritten with the largest value found by the scan above.
         DataGridView2.Rows(0).Cells(1).Value = max
+
+        ' A bad value or an empty grid stops the calculation with its error, and no table.
+        If Err.Number <> 0 Then
+            DataGridView2.Columns.Clear()
+            MsgBox(Err.Description, MsgBoxStyle.Critical)
+            Me.Cursor = Cursors.Default
+            Me.Text = currentform
+            Exit Sub
+        End If
 
         Chart1.Visible = True
         Chart1.Series.Clear()
@@ -378,9 +388,8 @@ Partial Public Class Form1
                 ' index 364, so p = 50 gives index 182.
                 j_poz = Math.Round((((Percentil - 100) * (-1)) / 100) * (DataGridView4.Rows.Count - 2))
 
-                ' The same one-row shift applies here. The 0% and 100% rows are set separately
-                ' below.
-                DataGridView2.Rows(n1 - 1).Cells(n2 + 1).Value = empArray(j_poz)
+                ' The 0% and 100% rows are set once more below.
+                DataGridView2.Rows(n1).Cells(n2 + 1).Value = empArray(j_poz)
 
 
                 n1 = n1 + 1
@@ -390,7 +399,7 @@ Partial Public Class Form1
 
             max = DataGridView4.Rows(0).Cells(0).Value
 
-            For k_r = 1 To DataGridView4.Rows.Count - 1
+            For k_r = 1 To DataGridView4.Rows.Count - 2
 
                 If DataGridView4.Rows(k_r).Cells(0).Value > max Then
                     max = DataGridView4.Rows(k_r).Cells(0).Value
@@ -402,6 +411,16 @@ Partial Public Class Form1
             DataGridView2.Rows(0).Cells(n2 + 1).Value = max
 
         Next n2
+
+        ' A bad date or value, or an empty grid, stops the calculation with its error, and no
+        ' table.
+        If Err.Number <> 0 Then
+            DataGridView2.Columns.Clear()
+            MsgBox(Err.Description, MsgBoxStyle.Critical)
+            Me.Cursor = Cursors.Default
+            Me.Text = currentform
+            Exit Sub
+        End If
 
         Chart1.Visible = True
         Chart1.Series.Clear()
@@ -504,7 +523,7 @@ Partial Public Class Form1
 
                 j_poz = Convert.ToInt32((((Percentil - 100) * (-1)) / 100) * (DataGridView4.Rows.Count - 2))
 
-                DataGridView2.Rows(n1 - 1).Cells(n2 + 1).Value = empArray(j_poz).ToString
+                DataGridView2.Rows(n1).Cells(n2 + 1).Value = empArray(j_poz).ToString
 
 
                 n1 = n1 + 1
@@ -514,7 +533,7 @@ Partial Public Class Form1
 
             max = DataGridView4.Rows(0).Cells(0).Value
 
-            For k_r = 1 To DataGridView4.Rows.Count - 1
+            For k_r = 1 To DataGridView4.Rows.Count - 2
 
                 If DataGridView4.Rows(k_r).Cells(0).Value > max Then
                     max = DataGridView4.Rows(k_r).Cells(0).Value

@@ -123,24 +123,25 @@ Partial Public Class Form1
             Cursor = Cursors.WaitCursor
 
 
-            ' The extension must match exactly. Upper-case extensions or forms such as ".jpg" or
-            ' ".tif" fall through and nothing is saved.
-            Select Case formato.ToString
+            ' The extension is matched in lower case. Any other extension falls through and nothing
+            ' is saved.
+            Select Case formato.ToString.ToLower
                 Case ".bmp"
                     Chart1.SaveImage(SaveFileDialog1.FileName, ChartImageFormat.Bmp)
                 Case ".emf"
                     Chart1.SaveImage(SaveFileDialog1.FileName, ChartImageFormat.Emf)
                 Case ".gif"
                     Chart1.SaveImage(SaveFileDialog1.FileName, ChartImageFormat.Gif)
-                Case ".jpeg"
+                Case ".jpeg", ".jpg"
                     Chart1.SaveImage(SaveFileDialog1.FileName, ChartImageFormat.Jpeg)
                 Case ".png"
                     Chart1.SaveImage(SaveFileDialog1.FileName, ChartImageFormat.Png)
-                Case ".tiff"
+                Case ".tiff", ".tif"
                     Chart1.SaveImage(SaveFileDialog1.FileName, ChartImageFormat.Tiff)
             End Select
             Cursor = Cursors.Default
         End If
+        SaveFileDialog1.Dispose()
     End Sub
 
 
@@ -267,7 +268,7 @@ Partial Public Class Form1
                 ' With n = 366, percentile 10 gives 0.9 * 364 = 327.6, which becomes 328, so low
                 ' percentiles select the largest flows.
                 p2 = ((((((aux_valor_dim - 100) * (-1)) / 100)) * (DataGridView4.Rows.Count - 2)))
-                DataGridView2.Rows(a - 1).Cells(ano_base + 1).Value = vetor_vazao(p2).ToString
+                DataGridView2.Rows(a).Cells(ano_base + 1).Value = vetor_vazao(p2).ToString
             Next
             ' Array index 0 is the minimum after the ascending sort. It goes to grid row
             ' Rows.Count - 2, which is the 100 percentile row (row 200 of 0 to 200).
@@ -276,7 +277,7 @@ Partial Public Class Form1
             'Descobrindo o maior valor
             aux_vazao = DataGridView4.Rows(0).Cells(0).Value
 
-            For i = 1 To DataGridView4.Rows.Count - 1
+            For i = 1 To DataGridView4.Rows.Count - 2
                 If (DataGridView4.Rows(i).Cells(0).Value > aux_vazao) Then
                     aux_vazao = DataGridView4.Rows(i).Cells(0).Value
                 End If
@@ -288,6 +289,15 @@ Partial Public Class Form1
             DataGridView4.Rows.Clear()
 
         Next
+        ' A bad date or value, or an empty grid, stops the calculation with its error, and no
+        ' table.
+        If Err.Number <> 0 Then
+            DataGridView2.Columns.Clear()
+            MsgBox(Err.Description, MsgBoxStyle.Critical)
+            Cursor = Cursors.Default
+            Me.Text = textooriginaldoform
+            Exit Sub
+        End If
         'Proceso de Master FDC
         With DataGridView2
             Dim vazaoacc As Decimal = 0

@@ -28,6 +28,12 @@ Partial Public Class Form1
 
             'Create an instance of the StreamReader object to read from a file.
             Dim sr As New StreamReader(OpenFileDialog1.FileName.ToString)
+            ' A file that cannot be opened is refused with the reason, and the grid is kept.
+            If sr Is Nothing Then
+                MsgBox(Err.Description, MsgBoxStyle.Critical)
+                Me.Cursor = Cursors.Default
+                Exit Sub
+            End If
             Dim Arr() As String
             Dim myLine As String = ""
 

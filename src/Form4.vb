@@ -49,18 +49,18 @@ Public Class Form4
                 Next
                 Array.Sort(empArray)
 
-                ' Same index rule and one-row shift as the year columns; row 0 gets the maximum
-                ' and the 100 % row the minimum.
+                ' Same index rule as the year columns; row 0 gets the maximum and the 100 % row
+                ' the minimum.
                 For n1 = 0 To 200
                     Percentil = .DataGridView2.Rows(n1).Cells(0).Value
                     j_poz = Math.Round((((Percentil - 100) * (-1)) / 100) * (.DataGridView4.Rows.Count - 2))
-                    .DataGridView2.Rows(n1 - 1).Cells(n2 + 1).Value = empArray(j_poz)
+                    .DataGridView2.Rows(n1).Cells(n2 + 1).Value = empArray(j_poz)
                 Next
 
                 .DataGridView2.Rows(.DataGridView2.Rows.Count - 2).Cells(n2 + 1).Value = empArray(0).ToString
 
                 max = .DataGridView4.Rows(0).Cells(0).Value
-                For k_r = 1 To .DataGridView4.Rows.Count - 1
+                For k_r = 1 To .DataGridView4.Rows.Count - 2
                     If .DataGridView4.Rows(k_r).Cells(0).Value > max Then
                         max = .DataGridView4.Rows(k_r).Cells(0).Value
                     End If
@@ -68,6 +68,13 @@ Public Class Form4
                 .DataGridView2.Rows(0).Cells(n2 + 1).Value = max
             Next n2
             .DataGridView4.Rows.Clear()
+            ' A bad date or value stops the calculation with its error, and no table.
+            If Err.Number <> 0 Then
+                .DataGridView2.Columns.Clear()
+                MsgBox(Err.Description, MsgBoxStyle.Critical)
+                Me.Cursor = Cursors.Default
+                Exit Sub
+            End If
 
             .Chart1.Visible = True
             .Chart1.Series.Clear()

@@ -23,8 +23,9 @@ Public Class DialogTests
         Answering(Sub() window.FDCSelectedPeriodsToolStripMenuItem.PerformClick(), (">>> Run >>>", periods))
 
         Assert.Equal("2001-02-10 - 2001-02-20", window.DataGridView2.Columns(2).HeaderText)
-        ' Both ends of a period count: January gives 31 down to 1, the second period 51 down to 41.
-        Assert.Equal({31.0, 1.0, 51.0, 41.0}, {Column(window, 1)(0), Column(window, 1)(200), Column(window, 2)(0), Column(window, 2)(200)})
+        ' Both ends of a period count: January gives 31 down to 1, the second period 51 down to 41;
+        ' row 3, 1.5 %, is index 0.985 * 30 rounded to 30.
+        Assert.Equal({31.0, 31.0, 1.0, 51.0, 41.0}, {Column(window, 1)(0), Column(window, 1)(3), Column(window, 1)(200), Column(window, 2)(0), Column(window, 2)(200)})
         Assert.Equal(2, window.Chart1.Series.Count)
         Assert.Equal(1, window.TabControl1.SelectedIndex)
     End Sub

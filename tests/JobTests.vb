@@ -15,6 +15,12 @@ Public Class JobTests
         Dim messages = Answering(Sub() window.ToolStripButton18.PerformClick(), Press("Open", data & ".gone"), Press("OK"))
         Assert.Contains("is not exist", messages.Single())
         Assert.Equal(3, window.DataGridView1.Rows.Count)
+
+        Using locked As New FileStream(data, FileMode.Open, FileAccess.ReadWrite, FileShare.None)
+            messages = Answering(Sub() window.OpenDataToolStripMenuItem.PerformClick(), Press("Open", data), Press("OK"))
+        End Using
+        Assert.Contains("river.txt", messages.Single())
+        Assert.Equal(3, window.DataGridView1.Rows.Count)
     End Sub
 
     <Fact>
@@ -42,6 +48,10 @@ Public Class JobTests
         Assert.Equal("Percentil" & vbTab & "Value" & vbTab, lines(0))
         Assert.Equal("0" & vbTab & "3" & vbTab, lines(1))
         Assert.Equal("100" & vbTab & "1" & vbTab, lines(201))
+
+        Dim unwritable = Path.Combine(Folder(), "missing", "table.txt")
+        Dim messages = Answering(Sub() window.SaveResultToolStripMenuItem.PerformClick(), Press("Save", unwritable), Press("OK"))
+        Assert.Contains(unwritable, messages.Single())
     End Sub
 
     <Fact>
@@ -76,8 +86,8 @@ Public Class JobTests
         window.ToolStripButton29.PerformClick()
         Assert.Equal({"Percentil", "2001", "2002"}, window.DataGridView2.Columns.Cast(Of DataGridViewColumn).Select(Function(c) c.HeaderText))
         Assert.Equal({365.0, 1.0, 1365.0, 1001.0}, {Column(window, 1)(0), Column(window, 1)(200), Column(window, 2)(0), Column(window, 2)(200)})
-        ' Row 100 holds 50.5 %: index 0.495 * 364, 180.18, rounded to 180, the 181st day.
-        Assert.Equal(181, Column(window, 1)(100))
+        ' Row 100 holds 50 %: index 0.5 * 364, 182, the 183rd day.
+        Assert.Equal(183, Column(window, 1)(100))
         Assert.Equal({"2001", "2002"}, window.Chart1.Series.Select(Function(s) s.Name))
     End Sub
 
@@ -87,8 +97,8 @@ Public Class JobTests
         Fill(window, Daily(#1/1/2001#, 730, Function(day) day.Month * 100 + day.Day))
         window.ToolStripButton30.PerformClick()
         Assert.Equal(13, window.DataGridView2.Columns.Count)
-        ' Both Februaries pooled: 201 to 228 twice.
-        Assert.Equal({228.0, 201.0}, {Column(window, 2)(0), Column(window, 2)(200)})
+        ' Both Februaries pooled: 201 to 228 twice; row 100, 50 %, is index 0.5 * 55 rounded to 28.
+        Assert.Equal({228.0, 215.0, 201.0}, {Column(window, 2)(0), Column(window, 2)(100), Column(window, 2)(200)})
         Assert.Equal(Globalization.CultureInfo.InvariantCulture.DateTimeFormat.MonthNames.Take(12), window.Chart1.Series.Select(Function(s) s.Name))
         Assert.All(window.Chart1.Series, Sub(s) Assert.Equal(SeriesChartType.Line, s.ChartType))
     End Sub
@@ -99,8 +109,21 @@ Public Class JobTests
         Fill(window, Daily(#1/1/2001#, 730, Function(day) day.DayOfYear + If(day.Year = 2002, 100, 0)))
         window.MasterFDCToolStripMenuItem.PerformClick()
         Assert.Equal({"Percentil", "Master FDC"}, window.DataGridView2.Columns.Cast(Of DataGridViewColumn).Select(Function(c) c.HeaderText))
-        Assert.Equal({415.0, 231.0, 51.0}, {Column(window, 1)(0), Column(window, 1)(100), Column(window, 1)(200)})
+        ' Row 100, 50 %, is index 182 of each year: (183 + 283) / 2.
+        Assert.Equal({415.0, 233.0, 51.0}, {Column(window, 1)(0), Column(window, 1)(100), Column(window, 1)(200)})
         Assert.Equal("Master FDC", window.Chart1.Series.Single().Name)
+    End Sub
+
+    <Fact>
+    Sub ABadValueStopsACalculationWithItsReasonAndNoTable()
+        Dim window = Main()
+        For Each method In {window.FullTimeSeriesFDCToolStripMenuItem, window.FDCYearsToolStripMenuItem, window.MasterFDCToolStripMenuItem}
+            window.CloseDataToolStripMenuItem.PerformClick()
+            Fill(window, {"2001-01-01" & vbTab & "2", "2001-01-02" & vbTab & "n/a"})
+            Dim messages = Answering(Sub() method.PerformClick(), Press("OK"))
+            Assert.Contains("n/a", messages.Single())
+            Assert.Equal(0, window.DataGridView2.Columns.Count)
+        Next
     End Sub
 
     <Fact>
@@ -136,12 +159,12 @@ Public Class JobTests
         Dim folder = Ui.Folder()
 
         Answering(Sub() window.ToolStripButton25.PerformClick(), Press("Save", Path.Combine(folder, "graph.png")))
-        Answering(Sub() window.SaveGraphToolStripMenuItem.PerformClick(), Press("Save", Path.Combine(folder, "graph.jpg")))
+        Answering(Sub() window.SaveGraphToolStripMenuItem.PerformClick(), Press("Save", Path.Combine(folder, "graph.txt")))
 
         Using picture = Drawing.Image.FromFile(Path.Combine(folder, "graph.png"))
             Assert.Equal(Drawing.Imaging.ImageFormat.Png, picture.RawFormat)
         End Using
-        Assert.False(File.Exists(Path.Combine(folder, "graph.jpg")))
+        Assert.False(File.Exists(Path.Combine(folder, "graph.txt")))
     End Sub
 
     <Fact>

@@ -13,8 +13,8 @@ Public Class MainWindowTests
 
         Dim values = Column(window, 1)
         Assert.Equal(9, values(0))
-        ' Row 100 holds the value for 50.5 %: index 0.495 * 4 rounded, 2, of 1, 1.5, 3, 4, 9.
-        Assert.Equal(3, values(100))
+        ' Row 74 holds 37 %: index 0.63 * 4, 2.52, rounded to 3, of 1, 1.5, 3, 4, 9.
+        Assert.Equal(4, values(74))
         Assert.Equal(1, values(200))
         Assert.Equal(1, window.TabControl1.SelectedIndex)
         Assert.Equal(201, window.Chart1.Series(0).Points.Count)
