@@ -12,7 +12,7 @@ Public Class BDP_F
         If iCol = 0 Then
             OpenFileDialog1.Title = "FDC"
             OpenFileDialog1.Multiselect = False
-            OpenFileDialog1.ShowDialog()
+            If OpenFileDialog1.ShowDialog() <> DialogResult.OK Then Exit Sub
             DataGridView5.Rows(iRow).Cells(0).Value = OpenFileDialog1.FileName
 
             Dim str, strc As String
@@ -30,10 +30,10 @@ Public Class BDP_F
         ElseIf iCol = 1 Then
 
             If Not DataGridView5.Rows(iRow).Cells(1).Value = "" Then
-                FolderBrowserDialog1.SelectedPath = DataGridView5.Rows(iRow).Cells(0).Value
+                FolderBrowserDialog1.SelectedPath = DataGridView5.Rows(iRow).Cells(1).Value
             End If
 
-            FolderBrowserDialog1.ShowDialog()
+            If FolderBrowserDialog1.ShowDialog() <> DialogResult.OK Then Exit Sub
             Dim Path = FolderBrowserDialog1.SelectedPath
             DataGridView5.Rows(iRow).Cells(1).Value = Path & "\"
 
@@ -149,7 +149,13 @@ Public Class BDP_F
 
                 'apro il file
                 OpenFileDialog1.FileName = DataGridView5.Rows(i).Cells(0).Value.ToString
-                Dim inputFDC As New System.IO.StreamReader(OpenFileDialog1.FileName.ToString)
+                Dim inputFDC As New System.IO.StreamReader(str0)
+                ' An input that cannot be read stops the run with the reason.
+                If inputFDC Is Nothing Then
+                    Me.Cursor = Cursors.Default
+                    MsgBox(Err.Description, vbCritical)
+                    Exit Sub
+                End If
                 Dim textFDC As String = ""
                 textFDC = inputFDC.ReadLine
                 ' The first line is discarded as a header. Every later line needs its value in the
@@ -197,10 +203,8 @@ Public Class BDP_F
                     ' Rows.Count - 2. With 101 values, y = 25 gives (100 - 25) / 100 * 100 = 75.
                     ' Storing into an Integer rounds to the nearest whole index.
                     chu = ((y - 100) * -1) / 100 * (Form1.DataGridView1.Rows.Count - 2)
-                    ' The value found for row iperc's percentile is written one row up, into row
-                    ' iperc - 1. Row 0 and the last row are overwritten below with the maximum and
-                    ' the minimum.
-                    Form1.DataGridView2.Rows(iperc - 1).Cells(1).Value = chunks1(chu).ToString
+                    ' Row 0 and the last row are overwritten below with the maximum and the minimum.
+                    Form1.DataGridView2.Rows(iperc).Cells(1).Value = chunks1(chu).ToString
                 Next iperc
                 'completo con il "minimo"
                 Form1.DataGridView2.Rows(Form1.DataGridView2.Rows.Count - 2).Cells(1).Value = chunks1(0).ToString
@@ -208,19 +212,25 @@ Public Class BDP_F
                 'completo con il "massimo"
                 Dim Masx As Decimal = Form1.DataGridView1.Rows(0).Cells(1).Value
                 Dim h As Integer
-                For h = 1 To Form1.DataGridView1.Rows.Count - 1
+                For h = 1 To Form1.DataGridView1.Rows.Count - 2
                     If Form1.DataGridView1.Rows(h).Cells(1).Value > Masx Then
                         Masx = Form1.DataGridView1.Rows(h).Cells(1).Value
                     End If
                 Next h
                 ' Row 0, the 0% percentile, holds the largest value.
                 Form1.DataGridView2.Rows(0).Cells(1).Value = Masx
+                ' A bad line or value stops the run with the reason, before its file is written.
+                If Err.Number <> 0 Then
+                    Me.Cursor = Cursors.Default
+                    MsgBox(str0 & ": " & Err.Description, vbCritical)
+                    Exit Sub
+                End If
 
                 'salvo
                 Dim c2 As Integer
-                c2 = Form1.DataGridView2.Rows.Count
+                c2 = Form1.DataGridView2.Rows.Count - 2
                 Dim c3 As Integer
-                c3 = Form1.DataGridView2.Columns.Count
+                c3 = Form1.DataGridView2.Columns.Count - 1
                 Dim strwrit As String = ""
                 Dim saveFileDialog1 As New SaveFileDialog
                 saveFileDialog1.FileName = DataGridView5.Rows(i).Cells(1).Value.ToString & DataGridView5.Rows(i).Cells(2).Value.ToString
@@ -230,6 +240,12 @@ Public Class BDP_F
                     System.IO.File.Delete(saveFileDialog1.FileName)
                 End If
                 Dim mySave As System.IO.StreamWriter = System.IO.File.AppendText(saveFileDialog1.FileName)
+                ' An output that cannot be written stops the run with the reason.
+                If mySave Is Nothing Then
+                    Me.Cursor = Cursors.Default
+                    MsgBox(Err.Description, vbCritical)
+                    Exit Sub
+                End If
 
                 'scrivo le intestazioni
                 Dim j As Integer

@@ -22,7 +22,7 @@ Public Class BDP_M
 
             OpenFileDialog1.Title = "FDC 2.1"
             OpenFileDialog1.Multiselect = False
-            OpenFileDialog1.ShowDialog()
+            If OpenFileDialog1.ShowDialog() <> DialogResult.OK Then Exit Sub
 
             DataGridView5.Rows.Item(i).Cells(0).Value = OpenFileDialog1.FileName
 
@@ -47,7 +47,7 @@ Public Class BDP_M
                 FolderBrowserDialog1.SelectedPath = DataGridView5.Rows.Item(i).Cells(1).Value
             End If
 
-            FolderBrowserDialog1.ShowDialog()
+            If FolderBrowserDialog1.ShowDialog() <> DialogResult.OK Then Exit Sub
             texto = FolderBrowserDialog1.SelectedPath
 
             ' A backslash is appended so the folder cell can be joined directly to the file name
@@ -188,7 +188,13 @@ Public Class BDP_M
                 '------------------------- Obtaining Data -----------------------------------------
 
                 OpenFileDialog1.FileName = DataGridView5.Rows.Item(i).Cells(0).Value.ToString
-                Dim myReader As New System.IO.StreamReader(OpenFileDialog1.FileName.ToString)
+                Dim myReader As New System.IO.StreamReader(input_filepath)
+                ' An input that cannot be read stops the run with the reason.
+                If myReader Is Nothing Then
+                    Me.Cursor = Cursors.Default
+                    MsgBox(Err.Description, MsgBoxStyle.Critical)
+                    Exit Sub
+                End If
 
                 'levanto el archivo
 
@@ -288,10 +294,7 @@ Public Class BDP_M
                         ' last index is 99: p = 0.5 gives 99.5 / 100 * 99 = 98.505, and CInt
                         ' rounds that to 99; p = 100 gives index 0.
                         Location = CInt((-(DiscretePoint - 100)) / 100 * (Form1.DataGridView4.Rows.Count - 2))
-                        ' The value for the point in row Cnt is written one row higher, so rows 0
-                        ' to 199 are filled from the points 0.5 to 100.
-                        Form1.DataGridView2.Rows.Item(Cnt - 1).Cells(MonthLoop + 1).Value = data(Location).ToString  'as the for loop starts at 1 GridView starts at 0, 
-                        'we need to substract 1 to get the right position within the grid
+                        Form1.DataGridView2.Rows.Item(Cnt).Cells(MonthLoop + 1).Value = data(Location).ToString  'row 0 gets the maximum below
                     Next
                     ' The last percentile row, labelled 100, receives data(0), the smallest value
                     ' of the month.
@@ -300,7 +303,7 @@ Public Class BDP_M
                     '-----------------------------------------------------------------------
                     'for each month the Max value between percentiles and points will incoming
                     Value = CDec(Form1.DataGridView4.Rows(0).Cells(0).Value)
-                    For Location = 1 To Form1.DataGridView4.Rows.Count - 1
+                    For Location = 1 To Form1.DataGridView4.Rows.Count - 2
                         If Form1.DataGridView4.Rows(Location).Cells(0).Value > Value Then
                             Value = CDec(Form1.DataGridView4.Rows(Location).Cells(0).Value)
                         End If
@@ -315,7 +318,7 @@ Public Class BDP_M
 
                 '----------------------------- Writing Text File ------------------------------------
                 'I repite a loop thought the two months vars. The first, the rows, the second, the columns.
-                lastrow = (Form1.DataGridView2.Rows.Count) - 1          'I set this variables to find the reference numbers in loops
+                lastrow = (Form1.DataGridView2.Rows.Count) - 2          'I set this variables to find the reference numbers in loops
                 lastcolumn = Form1.DataGridView2.Columns.Count - 1
                 outputText = ""
 
@@ -335,6 +338,12 @@ Public Class BDP_M
 
                 'Writing the headers
                 sw = System.IO.File.AppendText(saveFileDialog1.FileName)  'creates a new text file ready to input lines
+                ' An output that cannot be written stops the run with the reason.
+                If sw Is Nothing Then
+                    Me.Cursor = Cursors.Default
+                    MsgBox(Err.Description, MsgBoxStyle.Critical)
+                    Exit Sub
+                End If
 
                 'insert the headers
                 For ColumnLoop = 0 To lastcolumn

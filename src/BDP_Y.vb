@@ -12,7 +12,7 @@ Public Class BDP_Y
         If selectedcolumn = 0 Then
             OpenFileDialog1.Title = "FDC 2.1"
             OpenFileDialog1.Multiselect = False
-            OpenFileDialog1.ShowDialog()
+            If OpenFileDialog1.ShowDialog() <> DialogResult.OK Then Exit Sub
 
             DataGridView5.Rows(selectedrow).Cells(0).Value = OpenFileDialog1.FileName
             Dim strarr() As String
@@ -24,9 +24,9 @@ Public Class BDP_Y
             DataGridView5.Rows(selectedrow).Cells(1).Value = GetPath.Substring(0, GetPath.Length - GetFileName.Length + 4)
         ElseIf selectedcolumn = 1 Then
             If DataGridView5.Rows(selectedrow).Cells(1).Value <> "" Then
-                FolderBrowserDialog1.SelectedPath = DataGridView5.Rows(selectedrow).Cells(0).Value
+                FolderBrowserDialog1.SelectedPath = DataGridView5.Rows(selectedrow).Cells(1).Value
             End If
-            FolderBrowserDialog1.ShowDialog()
+            If FolderBrowserDialog1.ShowDialog() <> DialogResult.OK Then Exit Sub
             GetPath = FolderBrowserDialog1.SelectedPath
             ' The trailing backslash is needed because the path and the file name are joined
             ' directly when the output is written.
@@ -109,7 +109,7 @@ Public Class BDP_Y
 
     Private Sub Button2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button2.Click
         ' With On Error Resume Next, any run-time error skips only the failing statement and
-        ' execution goes on with the next one.
+        ' execution goes on with the next one; the checks below stop the run on a failed file.
         On Error Resume Next
         Dim resp As String
         resp = MsgBox("Can you really start with bulk calculation?", MsgBoxStyle.Question + MsgBoxStyle.YesNo)
@@ -140,7 +140,13 @@ Public Class BDP_Y
                 oufil_name = DataGridView5.Rows(i).Cells(2).Value.ToString
                 OpenFileDialog1.FileName = DataGridView5.Rows(i).Cells(0).Value.ToString
 
-                Dim file_open As New System.IO.StreamReader(OpenFileDialog1.FileName.ToString)
+                Dim file_open As New System.IO.StreamReader(db_folder)
+                ' An input that cannot be read stops the run with the reason.
+                If file_open Is Nothing Then
+                    Me.Cursor = Cursors.Default
+                    MsgBox(Err.Description, vbCritical)
+                    Exit Sub
+                End If
                 Dim stringa1 As String
                 stringa1 = ""
                 ' The first line is read and discarded as a header. Data start on the second line.
@@ -227,7 +233,7 @@ Public Class BDP_Y
                         ' values and percent = 25, (100 - 25) / 100 * 1000 = 750. The conversion
                         ' to Integer rounds rather than truncates.
                         VetPos = ((percent - 100) * -1 / 100) * (Form1.DataGridView4.Rows.Count - 2)
-                        Form1.DataGridView2.Rows(k - 1).Cells(j + 1).Value = VetCalcol(VetPos).ToString
+                        Form1.DataGridView2.Rows(k).Cells(j + 1).Value = VetCalcol(VetPos).ToString
                     Next
                     ' Row 200 holds 100 % and receives the smallest value. With the trailing new
                     ' row, that row sits at Count - 2.
@@ -235,7 +241,7 @@ Public Class BDP_Y
 
                     Dim max As Decimal
                     max = Form1.DataGridView4.Rows(0).Cells(0).Value
-                    For k = 1 To Form1.DataGridView4.Rows.Count - 1
+                    For k = 1 To Form1.DataGridView4.Rows.Count - 2
                         If Form1.DataGridView4.Rows(k).Cells(0).Value > max Then
                             max = Form1.DataGridView4.Rows(k).Cells(0).Value
                         End If
@@ -245,13 +251,20 @@ Public Class BDP_Y
 
                     Form1.DataGridView4.Rows.Clear()
                 Next
+                ' A bad line, date or value stops the run with the reason, before its file is
+                ' written.
+                If Err.Number <> 0 Then
+                    Me.Cursor = Cursors.Default
+                    MsgBox(db_folder & ": " & Err.Description, vbCritical)
+                    Exit Sub
+                End If
 
                 Dim bdp_rows, bdp_col As Integer
                 Dim StringaOut As String
 
                 StringaOut = ""
 
-                bdp_rows = Form1.DataGridView2.Rows.Count - 1
+                bdp_rows = Form1.DataGridView2.Rows.Count - 2
                 bdp_col = Form1.DataGridView2.Columns.Count - 1
                 Dim SalvaFileDialog As New SaveFileDialog
                 SalvaFileDialog.FileName = DataGridView5.Rows(i).Cells(1).Value.ToString & DataGridView5.Rows(i).Cells(2).Value.ToString
@@ -261,6 +274,12 @@ Public Class BDP_Y
                     System.IO.File.Delete(SalvaFileDialog.FileName)
                 End If
                 Dim WrtFile As System.IO.StreamWriter = System.IO.File.AppendText(SalvaFileDialog.FileName)
+                ' An output that cannot be written stops the run with the reason.
+                If WrtFile Is Nothing Then
+                    Me.Cursor = Cursors.Default
+                    MsgBox(Err.Description, vbCritical)
+                    Exit Sub
+                End If
 
                 For j = 0 To bdp_col
                     StringaOut = StringaOut & Form1.DataGridView2.Columns(j).HeaderText & vbTab

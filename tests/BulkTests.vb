@@ -21,6 +21,42 @@ Public Class BulkTests
         RunsEachFileAsTheMainWindowDoes(window, bulk.FolderBrowserDialog1, bulk.DataGridView5, bulk.ProgressBar1, window.FDCMonthsToolStripMenuItem1, window.FDCMonthsToolStripMenuItem)
     End Sub
 
+    ' A missing input, a bad value (which the months form does not check) and a missing output
+    ' folder each stop the run with a message that names the cause, in place of the completion one.
+    <Fact>
+    Sub ARunStopsAtAFileThatCannotBeReadOrWrittenAndSaysWhy()
+        Dim window = Main()
+        Dim folder = Ui.Folder() & "/"
+        File.WriteAllLines(folder & "good.txt", {"Date" & vbTab & "Q"}.Concat(Daily(#1/1/2001#, 400, Function(day) day.Day)))
+        File.WriteAllLines(folder & "bad.txt", {"Date" & vbTab & "Q", "2001-01-01" & vbTab & "n/a"})
+        Dim forms = {(Menu:=window.FullTimeSeriesFDCToolStripMenuItem1, Grid:=FDC_2_1.My.MyProject.Forms.BDP_F.DataGridView5, ChecksValues:=True),
+                     (Menu:=window.FDCYearsToolStripMenuItem1, Grid:=FDC_2_1.My.MyProject.Forms.BDP_Y.DataGridView5, ChecksValues:=True),
+                     (Menu:=window.FDCMonthsToolStripMenuItem1, Grid:=FDC_2_1.My.MyProject.Forms.BDP_M.DataGridView5, ChecksValues:=False)}
+        For Each bulk In forms
+            For Each failing In {(Input:="gone.txt", Output:=folder, Cause:="gone.txt"), (Input:="bad.txt", Output:=folder, Cause:="n/a"), (Input:="good.txt", Output:=folder & "none/", Cause:="none")}
+                If failing.Cause = "n/a" And Not bulk.ChecksValues Then Continue For
+                Dim messages = Answering(Sub() bulk.Menu.PerformClick(),
+                                         (">>> Run >>>", Sub(dialog) bulk.Grid.Rows.Add(folder & failing.Input, failing.Output, "out.txt")), Press("Yes"), Press("OK"))
+                Assert.Contains(failing.Cause, messages.Last())
+                bulk.Grid.Rows.Clear()
+            Next
+        Next
+    End Sub
+
+    <Fact>
+    Sub CancellingTheDialogOfADoubleClickedCellLeavesTheCell()
+        Main()
+        With FDC_2_1.My.MyProject.Forms
+            For Each grid In {.BDP_F.DataGridView5, .BDP_Y.DataGridView5, .BDP_M.DataGridView5}
+                grid.Rows.Add("/data/in.txt", "/data/out/", "out.txt")
+                For Each index In {0, 1}
+                    Answering(Sub() grid.GetType().GetMethod("OnCellDoubleClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(grid, {New DataGridViewCellEventArgs(index, 0)}))
+                    Assert.Equal({"/data/in.txt", "/data/out/", "out.txt"}, grid.Rows(0).Cells.Cast(Of DataGridViewCell).Select(Function(c) c.Value))
+                Next
+            Next
+        End With
+    End Sub
+
     ' Adds two input files, sets the output folder with Out Path and the output names in the grid,
     ' answers Run with No, then with Yes; No writes nothing, the progress bar counts both files,
     ' and each output file holds the table that the main window's method gives for its input.
