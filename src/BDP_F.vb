@@ -143,13 +143,16 @@ Public Class BDP_F
             For i = 0 To DataGridView5.Rows.Count - 2
                 Dim infile As String = (i + 1) & "/" & (DataGridView5.Rows.Count - 1)
 
-                Dim str0 As String = DataGridView5.Rows(i).Cells(0).Value.ToString
+                Dim str0 As String = DataGridView5.Rows(i).Cells(0).Value & ""
                 Dim str1 As String = DataGridView5.Rows(i).Cells(1).Value.ToString
                 Dim str3 As String = DataGridView5.Rows(i).Cells(2).Value.ToString
 
                 'apro il file
                 OpenFileDialog1.FileName = DataGridView5.Rows(i).Cells(0).Value.ToString
-                Dim inputFDC As New System.IO.StreamReader(str0)
+                ' A variable keeps the previous row's value when its assignment fails, so the reader
+                ' starts as Nothing and an empty input cell gives an empty path.
+                Dim inputFDC As System.IO.StreamReader = Nothing
+                inputFDC = New System.IO.StreamReader(str0)
                 ' An input that cannot be read stops the run with the reason.
                 If inputFDC Is Nothing Then
                     Me.Cursor = Cursors.Default
@@ -239,7 +242,9 @@ Public Class BDP_F
                 If System.IO.File.Exists(saveFileDialog1.FileName) = True Then
                     System.IO.File.Delete(saveFileDialog1.FileName)
                 End If
-                Dim mySave As System.IO.StreamWriter = System.IO.File.AppendText(saveFileDialog1.FileName)
+                ' Nothing first, so a failed open is not hidden by the previous row's writer.
+                Dim mySave As System.IO.StreamWriter = Nothing
+                mySave = System.IO.File.AppendText(saveFileDialog1.FileName)
                 ' An output that cannot be written stops the run with the reason.
                 If mySave Is Nothing Then
                     Me.Cursor = Cursors.Default

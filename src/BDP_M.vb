@@ -181,14 +181,17 @@ Public Class BDP_M
             For i As Integer = 0 To DataGridView5.Rows.Count - 2
 
                 Dim Cuenta_Shownow As String = (CStr(i + 1)) & "/" & DataGridView5.Rows.Count - 1
-                Dim input_filepath As String = (DataGridView5.Rows.Item(i).Cells(0).Value.ToString)
+                Dim input_filepath As String = DataGridView5.Rows.Item(i).Cells(0).Value & ""
                 Dim output_filepath As String = (DataGridView5.Rows.Item(i).Cells(1).Value.ToString)
                 Dim output_filename As String = (DataGridView5.Rows.Item(i).Cells(2).Value.ToString)
 
                 '------------------------- Obtaining Data -----------------------------------------
 
                 OpenFileDialog1.FileName = DataGridView5.Rows.Item(i).Cells(0).Value.ToString
-                Dim myReader As New System.IO.StreamReader(input_filepath)
+                ' A variable keeps the previous row's value when its assignment fails, so the reader
+                ' starts as Nothing and an empty input cell gives an empty path.
+                Dim myReader As System.IO.StreamReader = Nothing
+                myReader = New System.IO.StreamReader(input_filepath)
                 ' An input that cannot be read stops the run with the reason.
                 If myReader Is Nothing Then
                     Me.Cursor = Cursors.Default
@@ -212,7 +215,7 @@ Public Class BDP_M
                 Dim lastrow As Integer
                 Dim lastcolumn As Integer
                 Dim outputText As String
-                Dim sw As System.IO.StreamWriter
+                Dim sw As System.IO.StreamWriter = Nothing               ' so a failed open is not hidden by the previous row's writer
                 Dim data() As Decimal
                 Dim Value As Decimal
                 Dim DiscretePoint As Decimal

@@ -135,12 +135,15 @@ Public Class BDP_Y
                 ' DataGridView4 the values of one year, and DataGridView2 the result table.
                 Form1.CloseDataToolStripMenuItem.PerformClick()
                 provatypestring = (i + 1) & "/" & DataGridView5.Rows.Count - 1
-                db_folder = DataGridView5.Rows(i).Cells(0).Value.ToString
+                db_folder = DataGridView5.Rows(i).Cells(0).Value & ""
                 bdp_folder = DataGridView5.Rows(i).Cells(1).Value.ToString
                 oufil_name = DataGridView5.Rows(i).Cells(2).Value.ToString
                 OpenFileDialog1.FileName = DataGridView5.Rows(i).Cells(0).Value.ToString
 
-                Dim file_open As New System.IO.StreamReader(db_folder)
+                ' A variable keeps the previous row's value when its assignment fails, so the reader
+                ' starts as Nothing and an empty input cell gives an empty path.
+                Dim file_open As System.IO.StreamReader = Nothing
+                file_open = New System.IO.StreamReader(db_folder)
                 ' An input that cannot be read stops the run with the reason.
                 If file_open Is Nothing Then
                     Me.Cursor = Cursors.Default
@@ -273,7 +276,9 @@ Public Class BDP_Y
                 If System.IO.File.Exists(SalvaFileDialog.FileName) Then
                     System.IO.File.Delete(SalvaFileDialog.FileName)
                 End If
-                Dim WrtFile As System.IO.StreamWriter = System.IO.File.AppendText(SalvaFileDialog.FileName)
+                ' Nothing first, so a failed open is not hidden by the previous row's writer.
+                Dim WrtFile As System.IO.StreamWriter = Nothing
+                WrtFile = System.IO.File.AppendText(SalvaFileDialog.FileName)
                 ' An output that cannot be written stops the run with the reason.
                 If WrtFile Is Nothing Then
                     Me.Cursor = Cursors.Default

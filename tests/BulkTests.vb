@@ -21,8 +21,9 @@ Public Class BulkTests
         RunsEachFileAsTheMainWindowDoes(window, bulk.FolderBrowserDialog1, bulk.DataGridView5, bulk.ProgressBar1, window.FDCMonthsToolStripMenuItem1, window.FDCMonthsToolStripMenuItem)
     End Sub
 
-    ' A missing input, a bad value (which the months form does not check) and a missing output
-    ' folder each stop the run with a message that names the cause, in place of the completion one.
+    ' After a good row, a missing input, a bad value (which the months form does not check), a
+    ' missing output folder and an empty input cell each stop the run with a message that names
+    ' the cause, in place of the completion one, and write no file for the failing row.
     <Fact>
     Sub ARunStopsAtAFileThatCannotBeReadOrWrittenAndSaysWhy()
         Dim window = Main()
@@ -33,11 +34,15 @@ Public Class BulkTests
                      (Menu:=window.FDCYearsToolStripMenuItem1, Grid:=FDC_2_1.My.MyProject.Forms.BDP_Y.DataGridView5, ChecksValues:=True),
                      (Menu:=window.FDCMonthsToolStripMenuItem1, Grid:=FDC_2_1.My.MyProject.Forms.BDP_M.DataGridView5, ChecksValues:=False)}
         For Each bulk In forms
-            For Each failing In {(Input:="gone.txt", Output:=folder, Cause:="gone.txt"), (Input:="bad.txt", Output:=folder, Cause:="n/a"), (Input:="good.txt", Output:=folder & "none/", Cause:="none")}
+            For Each failing In {(Input:=folder & "gone.txt", Output:=folder, Cause:="gone.txt"), (Input:=folder & "bad.txt", Output:=folder, Cause:="n/a"), (Input:=folder & "good.txt", Output:=folder & "none/", Cause:="none"), (Input:=Nothing, Output:=folder, Cause:="path")}
                 If failing.Cause = "n/a" And Not bulk.ChecksValues Then Continue For
                 Dim messages = Answering(Sub() bulk.Menu.PerformClick(),
-                                         (">>> Run >>>", Sub(dialog) bulk.Grid.Rows.Add(folder & failing.Input, failing.Output, "out.txt")), Press("Yes"), Press("OK"))
+                                         (">>> Run >>>", Sub(dialog)
+                                                             bulk.Grid.Rows.Add(folder & "good.txt", folder, "first.txt")
+                                                             bulk.Grid.Rows.Add(failing.Input, failing.Output, "out.txt")
+                                                         End Sub), Press("Yes"), Press("OK"))
                 Assert.Contains(failing.Cause, messages.Last())
+                Assert.False(File.Exists(failing.Output & "out.txt"))
                 bulk.Grid.Rows.Clear()
             Next
         Next
