@@ -17,7 +17,7 @@ Public Class BDP_F
 
             Dim str, strc As String
             Dim array() As String
-            array = Split(OpenFileDialog1.FileName.ToString, "\")
+            array = Split(OpenFileDialog1.FileName, "\")
             DataGridView5.Rows(iRow).Cells(2).Value = "Out_" & array(UBound(array))
 
             strc = OpenFileDialog1.FileName
@@ -170,8 +170,8 @@ Public Class BDP_F
                 While Not textFDC Is Nothing
                     chunks = textFDC.Split(vbTab)
                     Form1.DataGridView1.Rows.Add()
-                    Form1.DataGridView1.Rows(Form1.DataGridView1.Rows.Count - 2).Cells(0).Value = chunks(0).ToString
-                    Form1.DataGridView1.Rows(Form1.DataGridView1.Rows.Count - 2).Cells(1).Value = chunks(1).ToString
+                    Form1.DataGridView1.Rows(Form1.DataGridView1.Rows.Count - 2).Cells(0).Value = chunks(0)
+                    Form1.DataGridView1.Rows(Form1.DataGridView1.Rows.Count - 2).Cells(1).Value = chunks(1)
                     textFDC = inputFDC.ReadLine
                 End While
                 inputFDC.Close()

@@ -29,7 +29,7 @@ Public Class BDP_M
             Dim temporal() As String
             Dim textoAUX As String
 
-            temporal = Split(OpenFileDialog1.FileName.ToString, "\")
+            temporal = Split(OpenFileDialog1.FileName, "\")
             DataGridView5.Rows.Item(i).Cells(2).Value = "Out_" & temporal(UBound(temporal))
             texto = OpenFileDialog1.FileName
             textoAUX = DataGridView5.Rows.Item(i).Cells(2).Value
@@ -231,8 +231,8 @@ Public Class BDP_M
 
                     temp = myString.Split(Chr(9))                        ' Vuelco en el vector temp "tabulado" los datos de la fila.
                     Form1.DataGridView1.Rows.Add()                                   ' Agrego una fila.
-                    Form1.DataGridView1.Rows.Item(Form1.DataGridView1.Rows.Count - 2).Cells(0).Value = temp(0).ToString    ' en la última fila del dgv cargo fecha.
-                    Form1.DataGridView1.Rows.Item(Form1.DataGridView1.Rows.Count - 2).Cells(1).Value = temp(1).ToString    ' en la última fila del dgv cargo dato.
+                    Form1.DataGridView1.Rows.Item(Form1.DataGridView1.Rows.Count - 2).Cells(0).Value = temp(0)    ' en la última fila del dgv cargo fecha.
+                    Form1.DataGridView1.Rows.Item(Form1.DataGridView1.Rows.Count - 2).Cells(1).Value = temp(1)    ' en la última fila del dgv cargo dato.
                     myString = myReader.ReadLine
 
                 Loop

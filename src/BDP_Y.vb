@@ -16,7 +16,7 @@ Public Class BDP_Y
 
             DataGridView5.Rows(selectedrow).Cells(0).Value = OpenFileDialog1.FileName
             Dim strarr() As String
-            strarr = Split(OpenFileDialog1.FileName.ToString, "\")
+            strarr = Split(OpenFileDialog1.FileName, "\")
             DataGridView5.Rows(selectedrow).Cells(2).Value = ("Out_" & strarr(UBound(strarr)))
             GetPath = OpenFileDialog1.FileName
             Dim GetFileName As String
@@ -164,8 +164,8 @@ Public Class BDP_Y
                     strarr = stringa1.Split(vbTab)
                     j = j + 1
                     Form1.DataGridView1.Rows.Add()
-                    Form1.DataGridView1.Rows(Form1.DataGridView1.Rows.Count - 2).Cells(0).Value = strarr(0).ToString
-                    Form1.DataGridView1.Rows(Form1.DataGridView1.Rows.Count - 2).Cells(1).Value = strarr(1).ToString
+                    Form1.DataGridView1.Rows(Form1.DataGridView1.Rows.Count - 2).Cells(0).Value = strarr(0)
+                    Form1.DataGridView1.Rows(Form1.DataGridView1.Rows.Count - 2).Cells(1).Value = strarr(1)
 
                     stringa1 = file_open.ReadLine
                 Loop
@@ -212,7 +212,7 @@ Public Class BDP_Y
                     Form1.DataGridView4.Rows.Clear()
 
                     Dim actual_year As Integer
-                    actual_year = my_vectnum(j).ToString
+                    actual_year = my_vectnum(j)
                     For k = 0 To Form1.DataGridView1.Rows.Count - 2
                         GetDateLine = Form1.DataGridView1.Rows(k).Cells(0).Value
                         If GetDateLine.Year = actual_year Then

@@ -116,7 +116,7 @@ Partial Public Class Form1
         SaveFileDialog1.FileName = ""
         SaveFileDialog1.ShowDialog()
 
-        formato = Path.GetExtension(SaveFileDialog1.FileName.ToString)
+        formato = Path.GetExtension(SaveFileDialog1.FileName)
         ' A cancelled dialog leaves FileName empty, since it was reset above, so nothing is
         ' written.
         If SaveFileDialog1.FileName <> "" Then
@@ -125,7 +125,7 @@ Partial Public Class Form1
 
             ' The extension is matched in lower case. Any other extension falls through and nothing
             ' is saved.
-            Select Case formato.ToString.ToLower
+            Select Case formato.ToLower
                 Case ".bmp"
                     Chart1.SaveImage(SaveFileDialog1.FileName, ChartImageFormat.Bmp)
                 Case ".emf"
@@ -161,7 +161,7 @@ Partial Public Class Form1
 
         Dim textooriginaldoform As String
         ' The title is swapped to a progress message and restored at the end.
-        textooriginaldoform = Me.Text.ToString
+        textooriginaldoform = Me.Text
 
         Me.Text = "FDC 2.1 - Calculation Processing..."
 
@@ -239,7 +239,7 @@ Partial Public Class Form1
         'Agora vamos iterar para os anos
         For ano_base = 0 To numero_de_anos
             DataGridView4.Rows.Clear()
-            valor_base = vetor_inteiro(ano_base).ToString
+            valor_base = vetor_inteiro(ano_base)
 
             ' Stops before the last grid row, so only filled rows whose date falls in the current
             ' year are copied.
@@ -340,7 +340,7 @@ Partial Public Class Form1
             .Visible = True
 
             .Series.Clear()
-            .Series.Add(Me.DataGridView2.Columns.Item(1).HeaderText.ToString)
+            .Series.Add(Me.DataGridView2.Columns.Item(1).HeaderText)
             .Series(0).ChartType = SeriesChartType.Line
             .Series(0).ToolTip = "Percentile: #AXISLABEL #VALX" + "\n" + "Value: #VAL " + "\n" + "Series: #SERIESNAME" + "\n"
             .ChartAreas(0).AxisY.Title = "Q (discharge)"

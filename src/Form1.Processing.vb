@@ -150,7 +150,7 @@ Partial Public Class Form1
         Dim Y As Decimal
         Dim j_poz As Integer
         ' The window title is saved here and restored once the calculation ends.
-        Dim currentform As String = Me.Text.ToString()
+        Dim currentform As String = Me.Text
         Me.Text = "FDC 2.1 - Calculation Processing..."
 
         ' The array has one slot per data row. The grid's trailing new-row line is left out.
@@ -255,7 +255,7 @@ Partial Public Class Form1
 
         ' This switches the view to the result table tab and its toolbar set.
         ResultTableToolStripMenuItem.PerformClick()
-        Me.Text = currentform.ToString
+        Me.Text = currentform
         Me.Cursor = Cursors.Default
 
     End Sub
@@ -263,7 +263,7 @@ Partial Public Class Form1
     Private Sub UseOnlyNotNullToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles UseOnlyNotNullToolStripMenuItem.Click
         On Error Resume Next
         Dim i As Integer
-        Dim currentform As String = Me.Text.ToString()
+        Dim currentform As String = Me.Text
         Me.Text = "FDC 2.1 - Calculation Processing..."
 
         Me.Cursor = Cursors.WaitCursor
@@ -311,7 +311,7 @@ Partial Public Class Form1
         Dim date2 As Date
         Dim Y As Decimal
         Dim j_poz As Integer
-        Dim currentform As String = Me.Text.ToString()
+        Dim currentform As String = Me.Text
         Me.Text = "FDC 2.1 - Calculation Processing..."
 
         date1 = DataGridView1.Rows(0).Cells(0).Value
@@ -427,7 +427,7 @@ Partial Public Class Form1
 
         For k_r = 1 To i + 1
 
-            Chart1.Series.Add(DataGridView2.Columns(k_r).HeaderText.ToString)
+            Chart1.Series.Add(DataGridView2.Columns(k_r).HeaderText)
             Chart1.Series(k_r - 1).ChartType = SeriesChartType.Line
             Chart1.Series(k_r - 1).ToolTip = "Percentile: #AXISLABEL #VALX\nValue: #VAL \nSeries: #SERIESNAME\n"
 
@@ -471,7 +471,7 @@ Partial Public Class Form1
         Dim date1 As Date
         Dim Y As Decimal
         Dim j_poz As Integer
-        Dim currentform As String = Me.Text.ToString()
+        Dim currentform As String = Me.Text
         Me.Text = "FDC 2.1 - Calculation Processing..."
 
         ' Twelve months are used, and column n2 + 1 holds month n2 + 1.

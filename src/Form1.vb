@@ -19,15 +19,15 @@ Partial Public Class Form1
         If OpenFileDialog1.FileName <> "" Then
 
             Me.Text = "FDC 2.1 - Importing Data..."
-            If Not System.IO.File.Exists(OpenFileDialog1.FileName.ToString) Then
-                MsgBox("File (" & OpenFileDialog1.FileName.ToString & ") is not exist.", MsgBoxStyle.Critical)
+            If Not System.IO.File.Exists(OpenFileDialog1.FileName) Then
+                MsgBox("File (" & OpenFileDialog1.FileName & ") is not exist.", MsgBoxStyle.Critical)
                 Exit Sub
             End If
 
             Me.Cursor = Cursors.WaitCursor
 
             'Create an instance of the StreamReader object to read from a file.
-            Dim sr As New StreamReader(OpenFileDialog1.FileName.ToString)
+            Dim sr As New StreamReader(OpenFileDialog1.FileName)
             ' A file that cannot be opened is refused with the reason, and the grid is kept.
             If sr Is Nothing Then
                 MsgBox(Err.Description, MsgBoxStyle.Critical)
@@ -53,8 +53,8 @@ Partial Public Class Form1
                 ' Rows.Add inserts above the grid's blank new-row, so with that row enabled the
                 ' added row sits at Count - 2. For example, after the first Add, Count is 2: row 0
                 ' holds the data and row 1 is the blank new-row.
-                DataGridView1.Rows(DataGridView1.Rows.Count - 2).Cells(0).Value = Arr(0).ToString
-                DataGridView1.Rows(DataGridView1.Rows.Count - 2).Cells(1).Value = Arr(1).ToString
+                DataGridView1.Rows(DataGridView1.Rows.Count - 2).Cells(0).Value = Arr(0)
+                DataGridView1.Rows(DataGridView1.Rows.Count - 2).Cells(1).Value = Arr(1)
 
                 myLine = sr.ReadLine
             Loop
@@ -62,7 +62,7 @@ Partial Public Class Form1
             sr.Close()
 
             ' The title shows the file name without its folder or extension.
-            Me.Text = "FDC 2.1 - " & IO.Path.GetFileNameWithoutExtension(OpenFileDialog1.FileName.ToString)
+            Me.Text = "FDC 2.1 - " & IO.Path.GetFileNameWithoutExtension(OpenFileDialog1.FileName)
 
         End If
         ' This also runs when the dialog was cancelled, which is harmless because the cursor is
@@ -79,7 +79,7 @@ Partial Public Class Form1
 
         Dim str As String
         ' The manual is looked up next to the executable, not in the current working directory.
-        str = My.Application.Info.DirectoryPath.ToString & "/FDC 2.1 - User's Manual.pdf"
+        str = My.Application.Info.DirectoryPath & "/FDC 2.1 - User's Manual.pdf"
         If System.IO.File.Exists(str) Then
             ' Starting the PDF path opens it in whichever program Windows associates with .pdf.
             System.Diagnostics.Process.Start(str)

@@ -83,7 +83,7 @@ Public Class Form4
 
             ' Each period becomes its own series. Column k_r goes to series k_r - 1.
             For k_r = 1 To periods + 1
-                .Chart1.Series.Add(.DataGridView2.Columns(k_r).HeaderText.ToString)
+                .Chart1.Series.Add(.DataGridView2.Columns(k_r).HeaderText)
                 .Chart1.Series(k_r - 1).ChartType = SeriesChartType.Line
                 .Chart1.Series(k_r - 1).ToolTip = "Percentile: #AXISLABEL #VALX\nValue: #VAL \nSeries: #SERIESNAME\n"
                 Y = Nothing
