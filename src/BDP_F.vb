@@ -65,7 +65,6 @@ Public Class BDP_F
             Dim j As Integer = 0
             Dim str As String
             Dim str2 As String
-            Dim str1 As String
             For j = iData To iCount - 1
                 DataGridView5.Rows.Add()
                 ' The grid keeps an empty new-row at the bottom, so the row just added sits at
@@ -77,8 +76,7 @@ Public Class BDP_F
                 DataGridView5.Rows(iData).Cells(2).Value = "Out_" & array(UBound(array))
                 str = DataGridView5.Rows(iData).Cells(2).Value
                 str2 = DataGridView5.Rows(iData).Cells(0).Value
-                str1 = str2
-                DataGridView5.Rows(iData).Cells(1).Value = str1.Substring(0, str2.Length - str.Length + 4)
+                DataGridView5.Rows(iData).Cells(1).Value = str2.Substring(0, str2.Length - str.Length + 4)
                 DataGridView5.Rows(iData).Selected = True
             Next
         End If

@@ -69,7 +69,6 @@ Public Class BDP_M
         Dim temp() As String
         Dim output_filename As String
         Dim output_filepath As String
-        Dim main As String
 
         OpenFileDialog1.Filter = "Text Files (*.txt)|*.txt"
         OpenFileDialog1.Title = "FDC 2.1"
@@ -95,10 +94,9 @@ Public Class BDP_M
                 DataGridView5.Rows.Item(row).Cells(2).Value = "Out_" & temp(UBound(temp))
                 output_filename = DataGridView5.Rows.Item(row).Cells(2).Value
                 output_filepath = DataGridView5.Rows.Item(row).Cells(0).Value
-                main = output_filepath
                 ' Same folder cut as in the double-click handler: the "+ 4" cancels the "Out_"
                 ' prefix, so only the file name is removed.
-                DataGridView5.Rows.Item(row).Cells(1).Value = main.Substring(0, output_filepath.Length - output_filename.Length + 4)
+                DataGridView5.Rows.Item(row).Cells(1).Value = output_filepath.Substring(0, output_filepath.Length - output_filename.Length + 4)
                 DataGridView5.Rows.Item(row).Selected = True
 
                 i = i + 1
