@@ -253,7 +253,7 @@ Public Class BDP_F
                 'scrivo le intestazioni
                 Dim j As Integer
                 For j = 0 To c3
-                    strwrit = strwrit & Form1.DataGridView2.Columns.Item(j).HeaderText & Chr(9)
+                    strwrit = strwrit & Form1.DataGridView2.Columns.Item(j).HeaderText & vbTab
                 Next j
                 mySave.WriteLine(strwrit)
                 strwrit = ""
@@ -262,7 +262,7 @@ Public Class BDP_F
                 Dim c1 As Integer
                 For c1 = 0 To c2
                     For j = 0 To c3
-                        strwrit = strwrit & Form1.DataGridView2.Rows(c1).Cells(j).Value & Chr(9)
+                        strwrit = strwrit & Form1.DataGridView2.Rows(c1).Cells(j).Value & vbTab
                     Next j
                     mySave.WriteLine(strwrit)
                     strwrit = ""

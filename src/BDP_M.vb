@@ -227,7 +227,7 @@ Public Class BDP_M
 
                 Do While (Not myString Is Nothing)
 
-                    temp = myString.Split(Chr(9))                        ' Vuelco en el vector temp "tabulado" los datos de la fila.
+                    temp = myString.Split(vbTab)                        ' Vuelco en el vector temp "tabulado" los datos de la fila.
                     Form1.DataGridView1.Rows.Add()                                   ' Agrego una fila.
                     Form1.DataGridView1.Rows.Item(Form1.DataGridView1.Rows.Count - 2).Cells(0).Value = temp(0)    ' en la última fila del dgv cargo fecha.
                     Form1.DataGridView1.Rows.Item(Form1.DataGridView1.Rows.Count - 2).Cells(1).Value = temp(1)    ' en la última fila del dgv cargo dato.
@@ -348,7 +348,7 @@ Public Class BDP_M
 
                 'insert the headers
                 For ColumnLoop = 0 To lastcolumn
-                    outputText = outputText & Form1.DataGridView2.Columns.Item(ColumnLoop).HeaderText & Chr(9)
+                    outputText = outputText & Form1.DataGridView2.Columns.Item(ColumnLoop).HeaderText & vbTab
                 Next
                 'Insert the info line
                 sw.WriteLine(outputText)
@@ -358,7 +358,7 @@ Public Class BDP_M
                 For row = 0 To lastrow
                     For ColumnLoop = 0 To lastcolumn
                         ' Every line, headers included, ends with a trailing tab.
-                        outputText = outputText & Form1.DataGridView2.Rows(row).Cells(ColumnLoop).Value & Chr(9)  'to keep tab delimited data original format
+                        outputText = outputText & Form1.DataGridView2.Rows(row).Cells(ColumnLoop).Value & vbTab  'to keep tab delimited data original format
                     Next
                     sw.WriteLine(outputText)
                     outputText = ""                         ' after writing the line, initializes the variable for the next one

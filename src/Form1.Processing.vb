@@ -476,7 +476,7 @@ Partial Public Class Form1
 
         ' Twelve months are used, and column n2 + 1 holds month n2 + 1.
         Dim TotalIndex As Integer = 11
-        Dim MonthsSet(11) As Integer
+        Dim MonthsSet(TotalIndex) As Integer
 
         DataGridView2.Columns.Clear()
         DataGridView2.Columns.Add("X", "Percentil")

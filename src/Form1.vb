@@ -46,7 +46,7 @@ Partial Public Class Form1
             Do While Not myLine Is Nothing
                 ' Only the first two tab-separated fields are copied, and any further fields on
                 ' the line are ignored.
-                Arr = myLine.Split(Chr(9))
+                Arr = myLine.Split(ControlChars.Tab)
                 P += 1
                 DataGridView1.Rows.Add()
 
