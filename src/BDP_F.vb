@@ -125,9 +125,9 @@ Public Class BDP_F
 
         On Error Resume Next
 
-        Dim mSaveBox As String = MsgBox("Can you really start with bulk data processing?", vbYesNo + vbQuestion)
+        Dim answer As String = MsgBox("Can you really start with bulk data processing?", vbYesNo + vbQuestion)
 
-        If mSaveBox = vbYes Then
+        If answer = vbYes Then
 
             'imposto il cursore come clessidra
             Me.Cursor = Cursors.WaitCursor
@@ -141,16 +141,16 @@ Public Class BDP_F
             For i = 0 To DataGridView5.Rows.Count - 2
                 Dim infile As String = (i + 1) & "/" & (DataGridView5.Rows.Count - 1)
 
-                Dim str0 As String = DataGridView5.Rows(i).Cells(0).Value & ""
-                Dim str1 As String = DataGridView5.Rows(i).Cells(1).Value.ToString
-                Dim str3 As String = DataGridView5.Rows(i).Cells(2).Value.ToString
+                Dim inputPath As String = DataGridView5.Rows(i).Cells(0).Value & ""
+                Dim outputFolder As String = DataGridView5.Rows(i).Cells(1).Value.ToString
+                Dim outputName As String = DataGridView5.Rows(i).Cells(2).Value.ToString
 
                 'apro il file
                 OpenFileDialog1.FileName = DataGridView5.Rows(i).Cells(0).Value.ToString
                 ' A variable keeps the previous row's value when its assignment fails, so the reader
                 ' starts as Nothing and an empty input cell gives an empty path.
                 Dim inputFDC As System.IO.StreamReader = Nothing
-                inputFDC = New System.IO.StreamReader(str0)
+                inputFDC = New System.IO.StreamReader(inputPath)
                 ' An input that cannot be read stops the run with the reason.
                 If inputFDC Is Nothing Then
                     Me.Cursor = Cursors.Default
@@ -174,14 +174,14 @@ Public Class BDP_F
                 End While
                 inputFDC.Close()
                 'creo l'array con i valori delle percentuali
-                Dim chunks1(Form1.DataGridView1.Rows.Count - 2) As Decimal
+                Dim values(Form1.DataGridView1.Rows.Count - 2) As Decimal
                 Dim iperc As Integer = 0
                 For iperc = 0 To Form1.DataGridView1.Rows.Count - 2
                     ' The text is converted to Decimal with the current culture's number format.
-                    chunks1(iperc) = Form1.DataGridView1.Rows(iperc).Cells(1).Value.ToString
+                    values(iperc) = Form1.DataGridView1.Rows(iperc).Cells(1).Value.ToString
                 Next iperc
                 'va in ordine crescente dall'alto verso il basso
-                Array.Sort(chunks1)
+                Array.Sort(values)
 
                 'elaboro la percentile
                 Form1.DataGridView2.Columns.Clear()
@@ -196,34 +196,34 @@ Public Class BDP_F
                 Loop Until iperc > 200
                 'inserisco i valori per ogni riga (percentili)
                 Dim y As Decimal
-                Dim chu As Integer
+                Dim position As Integer
                 For iperc = 1 To 200
                     y = Form1.DataGridView2.Rows(iperc).Cells(0).Value
                     ' Maps percentile y to an index in the ascending array, counted down from the
                     ' top, so about y percent of values lie at or above it. The last index is
                     ' Rows.Count - 2. With 101 values, y = 25 gives (100 - 25) / 100 * 100 = 75.
                     ' Storing into an Integer rounds to the nearest whole index.
-                    chu = ((y - 100) * -1) / 100 * (Form1.DataGridView1.Rows.Count - 2)
+                    position = ((y - 100) * -1) / 100 * (Form1.DataGridView1.Rows.Count - 2)
                     ' Row 0 and the last row are overwritten below with the maximum and the minimum.
-                    Form1.DataGridView2.Rows(iperc).Cells(1).Value = chunks1(chu).ToString
+                    Form1.DataGridView2.Rows(iperc).Cells(1).Value = values(position).ToString
                 Next iperc
                 'completo con il "minimo"
-                Form1.DataGridView2.Rows(Form1.DataGridView2.Rows.Count - 2).Cells(1).Value = chunks1(0).ToString
+                Form1.DataGridView2.Rows(Form1.DataGridView2.Rows.Count - 2).Cells(1).Value = values(0).ToString
 
                 'completo con il "massimo"
-                Dim Masx As Decimal = Form1.DataGridView1.Rows(0).Cells(1).Value
+                Dim max As Decimal = Form1.DataGridView1.Rows(0).Cells(1).Value
                 Dim h As Integer
                 For h = 1 To Form1.DataGridView1.Rows.Count - 2
-                    If Form1.DataGridView1.Rows(h).Cells(1).Value > Masx Then
-                        Masx = Form1.DataGridView1.Rows(h).Cells(1).Value
+                    If Form1.DataGridView1.Rows(h).Cells(1).Value > max Then
+                        max = Form1.DataGridView1.Rows(h).Cells(1).Value
                     End If
                 Next h
                 ' Row 0, the 0% percentile, holds the largest value.
-                Form1.DataGridView2.Rows(0).Cells(1).Value = Masx
+                Form1.DataGridView2.Rows(0).Cells(1).Value = max
                 ' A bad line or value stops the run with the reason, before its file is written.
                 If Err.Number <> 0 Then
                     Me.Cursor = Cursors.Default
-                    MsgBox(str0 & ": " & Err.Description, vbCritical)
+                    MsgBox(inputPath & ": " & Err.Description, vbCritical)
                     Exit Sub
                 End If
 
