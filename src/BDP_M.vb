@@ -13,7 +13,7 @@ Public Class BDP_M
     Private Sub DataGridView5_CellDoubleClick(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles DataGridView5.CellDoubleClick
         On Error Resume Next
 
-        Dim FilePathLength As String
+        Dim output_folder As String
         Dim i As Integer = e.RowIndex
         Dim j As Integer = e.ColumnIndex
         Dim texto As String
@@ -36,8 +36,8 @@ Public Class BDP_M
             ' Cutting the length of the name without its "Out_" prefix leaves the folder with its
             ' trailing backslash. For "C:\d\a.txt" (10 chars) and "Out_a.txt" (9): 10 - 9 + 4 = 5
             ' gives "C:\d\".
-            FilePathLength = (texto.Substring(0, texto.Length - textoAUX.Length + 4))
-            DataGridView5.Rows.Item(i).Cells(1).Value = FilePathLength
+            output_folder = (texto.Substring(0, texto.Length - textoAUX.Length + 4))
+            DataGridView5.Rows.Item(i).Cells(1).Value = output_folder
 
         ElseIf j = 1 Then
 
@@ -68,7 +68,7 @@ Public Class BDP_M
         Dim row As Integer
         Dim temp() As String
         Dim output_filename As String
-        Dim output_filepath As String
+        Dim input_filepath As String
 
         OpenFileDialog1.Filter = "Text Files (*.txt)|*.txt"
         OpenFileDialog1.Title = "FDC 2.1"
@@ -93,10 +93,10 @@ Public Class BDP_M
                 temp = Split(archivos(i), "\")
                 DataGridView5.Rows.Item(row).Cells(2).Value = "Out_" & temp(UBound(temp))
                 output_filename = DataGridView5.Rows.Item(row).Cells(2).Value
-                output_filepath = DataGridView5.Rows.Item(row).Cells(0).Value
+                input_filepath = DataGridView5.Rows.Item(row).Cells(0).Value
                 ' Same folder cut as in the double-click handler: the "+ 4" cancels the "Out_"
                 ' prefix, so only the file name is removed.
-                DataGridView5.Rows.Item(row).Cells(1).Value = output_filepath.Substring(0, output_filepath.Length - output_filename.Length + 4)
+                DataGridView5.Rows.Item(row).Cells(1).Value = input_filepath.Substring(0, input_filepath.Length - output_filename.Length + 4)
                 DataGridView5.Rows.Item(row).Selected = True
 
                 i = i + 1

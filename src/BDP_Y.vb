@@ -118,11 +118,11 @@ Public Class BDP_Y
             Dim i As Integer
             Dim k As Integer
             Dim provatypestring As String
-            Dim db_folder As String
+            Dim input_filepath As String
             Dim bdp_folder As String
             Dim oufil_name As String
             Dim GetDateLine As DateTime
-            Dim GetDatePercentil As DateTime
+            Dim GetDateSample As DateTime
             Me.Cursor = Cursors.WaitCursor
             ProgressBar1.Value = 0
             ProgressBar1.Minimum = 0
@@ -135,7 +135,7 @@ Public Class BDP_Y
                 ' DataGridView4 the values of one year, and DataGridView2 the result table.
                 Form1.CloseDataToolStripMenuItem.PerformClick()
                 provatypestring = (i + 1) & "/" & DataGridView5.Rows.Count - 1
-                db_folder = DataGridView5.Rows(i).Cells(0).Value & ""
+                input_filepath = DataGridView5.Rows(i).Cells(0).Value & ""
                 bdp_folder = DataGridView5.Rows(i).Cells(1).Value.ToString
                 oufil_name = DataGridView5.Rows(i).Cells(2).Value.ToString
                 OpenFileDialog1.FileName = DataGridView5.Rows(i).Cells(0).Value.ToString
@@ -143,7 +143,7 @@ Public Class BDP_Y
                 ' A variable keeps the previous row's value when its assignment fails, so the reader
                 ' starts as Nothing and an empty input cell gives an empty path.
                 Dim file_open As System.IO.StreamReader = Nothing
-                file_open = New System.IO.StreamReader(db_folder)
+                file_open = New System.IO.StreamReader(input_filepath)
                 ' An input that cannot be read stops the run with the reason.
                 If file_open Is Nothing Then
                     Me.Cursor = Cursors.Default
@@ -182,11 +182,11 @@ Public Class BDP_Y
                 ' Only every tenth row is checked, and a year is added only if it is greater than
                 ' the last one found. The data are therefore expected in ascending date order.
                 For j = 1 To Form1.DataGridView1.Rows.Count - 1 Step 10
-                    GetDatePercentil = Form1.DataGridView1.Rows(j).Cells(0).Value
-                    If GetDatePercentil.Year > GetDateLine.Year Then
-                        GetDateLine = GetDatePercentil
+                    GetDateSample = Form1.DataGridView1.Rows(j).Cells(0).Value
+                    If GetDateSample.Year > GetDateLine.Year Then
+                        GetDateLine = GetDateSample
                         Nparameters = Nparameters + 1
-                        ColumnHead = ColumnHead & "&" & GetDatePercentil.Year
+                        ColumnHead = ColumnHead & "&" & GetDateSample.Year
                     End If
                 Next
                 my_vect = ColumnHead.Split("&")
@@ -258,7 +258,7 @@ Public Class BDP_Y
                 ' written.
                 If Err.Number <> 0 Then
                     Me.Cursor = Cursors.Default
-                    MsgBox(db_folder & ": " & Err.Description, vbCritical)
+                    MsgBox(input_filepath & ": " & Err.Description, vbCritical)
                     Exit Sub
                 End If
 
