@@ -319,10 +319,10 @@ Partial Public Class Form1
             .Columns.Clear()
 
             .Columns.Add("X", "Percentil")
-            Dim colunaMaster As Integer = Me.DataGridView2.Columns.Count - 1
+            Dim colunaPercentil As Integer = Me.DataGridView2.Columns.Count - 1
             ' Kept unsortable so that row i always holds percentile i * 0.5, which the plot loop
             ' relies on.
-            Me.DataGridView2.Columns(colunaMaster).SortMode = DataGridViewColumnSortMode.NotSortable
+            Me.DataGridView2.Columns(colunaPercentil).SortMode = DataGridViewColumnSortMode.NotSortable
 
             .Columns.Add("Master FDC", "Master FDC")
             Dim colunaFDC As Integer = Me.DataGridView2.Columns.Count - 1

@@ -154,16 +154,16 @@ Partial Public Class Form1
         Me.Text = "FDC 2.1 - Calculation Processing..."
 
         ' The array has one slot per data row. The grid's trailing new-row line is left out.
-        Dim empArray(DataGridView1.Rows.Count - 2) As Decimal
+        Dim values(DataGridView1.Rows.Count - 2) As Decimal
         For i = 0 To DataGridView1.Rows.Count - 2
             ' The value passes through a string into a Decimal, so the conversion follows the
             ' current culture's number format.
-            empArray(i) = DataGridView1.Rows(i).Cells(1).Value.ToString
+            values(i) = DataGridView1.Rows(i).Cells(1).Value.ToString
         Next
 
         ' After the ascending sort, index 0 is the smallest discharge and the last index is the
         ' largest.
-        Array.Sort(empArray)
+        Array.Sort(values)
         DataGridView2.Columns.Clear()
         DataGridView2.Columns.Add("X", "Percentil")
         DataGridView2.Columns(DataGridView2.Columns.Count - 1).SortMode = DataGridViewColumnSortMode.NotSortable
@@ -192,17 +192,17 @@ Partial Public Class Form1
             ' even number.
             j_poz = Convert.ToInt32((((Percentil - 100) * (-1)) / 100) * (DataGridView1.Rows.Count - 2))
 
-            DataGridView2.Rows(n1).Cells(1).Value = empArray(j_poz).ToString
+            DataGridView2.Rows(n1).Cells(1).Value = values(j_poz).ToString
 
             n1 = n1 + 1
         Loop
 
         ' Rows.Count - 2 is the 100% row, using the same trailing new-row offset. It receives the
         ' smallest value of the record.
-        DataGridView2.Rows(DataGridView2.Rows.Count - 2).Cells(1).Value = empArray(0).ToString
+        DataGridView2.Rows(DataGridView2.Rows.Count - 2).Cells(1).Value = values(0).ToString
 
 
-        DataGridView2.Rows(DataGridView2.Rows.Count - 2).Cells(1).Value = empArray(0).ToString
+        DataGridView2.Rows(DataGridView2.Rows.Count - 2).Cells(1).Value = values(0).ToString
         max = DataGridView1.Rows(0).Cells(1).Value
 
         For i = 1 To DataGridView1.Rows.Count - 2
@@ -333,9 +333,9 @@ Partial Public Class Form1
         Next
         Dim years() As String = CorrectYears.Split("&")
 
-        Dim ias(years.Length - 1) As Integer
+        Dim yearNumbers(years.Length - 1) As Integer
         For n2 = 0 To years.Length - 1
-            ias(n2) = CInt(years(n2))
+            yearNumbers(n2) = CInt(years(n2))
         Next n2
 
         DataGridView2.Columns.Clear()
@@ -344,7 +344,7 @@ Partial Public Class Form1
 
 
         For n2 = 0 To i
-            DataGridView2.Columns.Add("X", (ias(n2).ToString))
+            DataGridView2.Columns.Add("X", (yearNumbers(n2).ToString))
             DataGridView2.Columns(DataGridView2.Columns.Count - 1).SortMode = DataGridViewColumnSortMode.NotSortable
         Next
 
@@ -355,11 +355,11 @@ Partial Public Class Form1
         Loop
         Dim k_r, yy As Integer
         Dim max As Decimal
-        Dim empArray() As Decimal
+        Dim values() As Decimal
 
         For n2 = 0 To i
             DataGridView4.Rows.Clear()
-            yy = ias(n2)
+            yy = yearNumbers(n2)
             ' DataGridView4 serves as a scratch list holding only the values of the current year.
             For n1 = 0 To DataGridView1.Rows.Count - 2
                 date1 = DataGridView1.Rows(n1).Cells(0).Value
@@ -370,11 +370,11 @@ Partial Public Class Form1
 
             ' The array is resized per year to the scratch grid's data rows, leaving out its
             ' new-row line.
-            ReDim empArray(DataGridView4.Rows.Count - 2)
+            ReDim values(DataGridView4.Rows.Count - 2)
             For n1 = 0 To DataGridView4.Rows.Count - 2
-                empArray(n1) = DataGridView4.Rows(n1).Cells(0).Value.ToString
+                values(n1) = DataGridView4.Rows(n1).Cells(0).Value.ToString
             Next
-            Array.Sort(empArray)
+            Array.Sort(values)
 
             ' Wyliczanie przedziału percentylowego
 
@@ -389,13 +389,13 @@ Partial Public Class Form1
                 j_poz = Math.Round((((Percentil - 100) * (-1)) / 100) * (DataGridView4.Rows.Count - 2))
 
                 ' The 0% and 100% rows are set once more below.
-                DataGridView2.Rows(n1).Cells(n2 + 1).Value = empArray(j_poz)
+                DataGridView2.Rows(n1).Cells(n2 + 1).Value = values(j_poz)
 
 
                 n1 = n1 + 1
             Loop
 
-            DataGridView2.Rows(DataGridView2.Rows.Count - 2).Cells(n2 + 1).Value = empArray(0).ToString
+            DataGridView2.Rows(DataGridView2.Rows.Count - 2).Cells(n2 + 1).Value = values(0).ToString
 
             max = DataGridView4.Rows(0).Cells(0).Value
 
@@ -493,7 +493,7 @@ Partial Public Class Form1
         Loop
         Dim k_r, mm As Integer
         Dim max As Decimal
-        Dim empArray() As Decimal
+        Dim values() As Decimal
 
         For n2 = 0 To TotalIndex
             DataGridView4.Rows.Clear()
@@ -507,12 +507,12 @@ Partial Public Class Form1
                 End If
             Next n1
 
-            ReDim empArray(DataGridView4.Rows.Count - 2)
+            ReDim values(DataGridView4.Rows.Count - 2)
             For n1 = 0 To DataGridView4.Rows.Count - 2
-                empArray(n1) = DataGridView4.Rows(n1).Cells(0).Value.ToString
+                values(n1) = DataGridView4.Rows(n1).Cells(0).Value.ToString
             Next
 
-            Array.Sort(empArray)
+            Array.Sort(values)
 
             ' Wyliczanie przedziału percentylowego
 
@@ -523,13 +523,13 @@ Partial Public Class Form1
 
                 j_poz = Convert.ToInt32((((Percentil - 100) * (-1)) / 100) * (DataGridView4.Rows.Count - 2))
 
-                DataGridView2.Rows(n1).Cells(n2 + 1).Value = empArray(j_poz).ToString
+                DataGridView2.Rows(n1).Cells(n2 + 1).Value = values(j_poz).ToString
 
 
                 n1 = n1 + 1
             Loop
 
-            DataGridView2.Rows(DataGridView2.Rows.Count - 2).Cells(n2 + 1).Value = empArray(0).ToString
+            DataGridView2.Rows(DataGridView2.Rows.Count - 2).Cells(n2 + 1).Value = values(0).ToString
 
             max = DataGridView4.Rows(0).Cells(0).Value
 

@@ -13,7 +13,7 @@ Public Class Form4
         Dim Y As Decimal
         Dim j_poz As Integer
         Dim max As Decimal
-        Dim empArray() As Decimal
+        Dim values() As Decimal
         ' The grid keeps its new row last, so the periods run from 0 to Rows.Count - 2.
         Dim periods As Integer = DataGridView1.Rows.Count - 2
 
@@ -43,21 +43,21 @@ Public Class Form4
                 ' A period with no data keeps an empty column.
                 If .DataGridView4.Rows.Count < 2 Then Continue For
 
-                ReDim empArray(.DataGridView4.Rows.Count - 2)
+                ReDim values(.DataGridView4.Rows.Count - 2)
                 For n1 = 0 To .DataGridView4.Rows.Count - 2
-                    empArray(n1) = .DataGridView4.Rows(n1).Cells(0).Value.ToString
+                    values(n1) = .DataGridView4.Rows(n1).Cells(0).Value.ToString
                 Next
-                Array.Sort(empArray)
+                Array.Sort(values)
 
                 ' Same index rule as the year columns; row 0 gets the maximum and the 100 % row
                 ' the minimum.
                 For n1 = 0 To 200
                     Percentil = .DataGridView2.Rows(n1).Cells(0).Value
                     j_poz = Math.Round((((Percentil - 100) * (-1)) / 100) * (.DataGridView4.Rows.Count - 2))
-                    .DataGridView2.Rows(n1).Cells(n2 + 1).Value = empArray(j_poz)
+                    .DataGridView2.Rows(n1).Cells(n2 + 1).Value = values(j_poz)
                 Next
 
-                .DataGridView2.Rows(.DataGridView2.Rows.Count - 2).Cells(n2 + 1).Value = empArray(0).ToString
+                .DataGridView2.Rows(.DataGridView2.Rows.Count - 2).Cells(n2 + 1).Value = values(0).ToString
 
                 max = .DataGridView4.Rows(0).Cells(0).Value
                 For k_r = 1 To .DataGridView4.Rows.Count - 2
